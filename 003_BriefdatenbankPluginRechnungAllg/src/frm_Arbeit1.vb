@@ -41,6 +41,8 @@ Public Class frm_Arbeit1
         ' restored value goes through the control's change handling and validation again.
         MWStAlphaNumericTextBox.Text = "y"
         MWStAlphaNumericTextBox.Text = copy
+        ' Its Changed handler returns while loading, so the stored rate is read here.
+        If MehrwertsteuerCheckBox.Checked AndAlso MWStAlphaNumericTextBox.ErrorMessage = "" Then m_Mehrwertsteuersatz = CDec(copy)
     End Sub
 
     Public Shadows ReadOnly Property Result() As Common.PlugInResult
@@ -153,10 +155,10 @@ Public Class frm_Arbeit1
     Dim m_Mehrwertsteuersatz As Decimal = 0.0D
 
     Private Sub CheckBoxMehrwertsteuer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MehrwertsteuerCheckBox.CheckedChanged
-        ' Events raised while the form is loading are ignored.
+        ' Events raised while the form is loading are ignored. The rate counts only while the
+        ' box is ticked, so it is taken anew from the rate box.
         If m_Initialisierung Then Exit Sub
-        Summe_Berechnen()
-        MakeOKCheck()
+        AlphaNumericTextBoxMWSt_Changed(MWStAlphaNumericTextBox, 0, MWStAlphaNumericTextBox.ErrorMessage, MWStAlphaNumericTextBox.Text)
     End Sub
 
     Private Sub AlphaNumericTextBoxMWSt_Changed(ByVal Sender As Common.ValidatedControls.IValidatedControl, ByVal ErrorControlIndex As Integer, ByVal ErrorMessage As String, ByVal ValidatedValue As String) Handles MWStAlphaNumericTextBox.Changed

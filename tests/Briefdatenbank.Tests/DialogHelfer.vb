@@ -11,13 +11,13 @@ Public Module DialogHelfer
     ''' Runs Arbeiten with the XMLWert and a fresh copy of the templates; once the dialog shows,
     ''' Bedienen gets the form. Whatever Bedienen throws closes the dialog and is thrown here.
     ''' </summary>
-    Public Function Ausfuehren(ByVal PlugIn As IPlugIn, ByVal XMLWert As String, ByVal Bedienen As Action(Of frm_Plugin_Base), Optional ByVal Vorlagen As String = Nothing) As PlugInResult
+    Public Function Ausfuehren(Of T As frm_Plugin_Base)(ByVal PlugIn As IPlugIn, ByVal XMLWert As String, ByVal Bedienen As Action(Of T), Optional ByVal Vorlagen As String = Nothing) As PlugInResult
         Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         Dim Daten As New PlugInUebergabeDaten With {.XMLWert = XMLWert, .VorlagenPfad = If(Vorlagen, VorlagenKopieren())}
         Dim Fehler As Exception = Nothing
         Dim Uhr As New System.Windows.Forms.Timer With {.Interval = 20}
         AddHandler Uhr.Tick, Sub()
-                                 Dim Dialog As frm_Plugin_Base = Application.OpenForms.OfType(Of frm_Plugin_Base)().FirstOrDefault(Function(f) f.Visible)
+                                 Dim Dialog As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
                                  If Dialog Is Nothing Then Return
                                  Uhr.Stop()
                                  Try

@@ -5,7 +5,7 @@ Public Class QuittungTests
     ''' <summary>A new receipt dated 01.03.2026 with two items, confirmed with OK.</summary>
     Private Function NeueQuittung(ByRef OKFrei As Boolean) As PlugInResult
         Dim Frei As Boolean
-        Dim Ergebnis As PlugInResult = Ausfuehren(New Quittung(), "", Sub(Dialog)
+        Dim Ergebnis As PlugInResult = Ausfuehren(Of frm_Plugin_Base)(New Quittung(), "", Sub(Dialog)
                                                                           Dim Grid As PostenDataGridView = Element(Of PostenDataGridView)(Dialog, "PostenDataGridView1")
                                                                           Dialog.BriefdatumDateTextBox.Text = "01.03.2026"
                                                                           PostenEingeben(Grid, "Beratung", 50D)
@@ -37,7 +37,7 @@ Public Class QuittungTests
         Dim Gespeichert As PlugInResult = NeueQuittung(Nothing)
         Dim Datum As String = Nothing, Betreff As String = Nothing, Summe As String = Nothing
 
-        Dim Ergebnis As PlugInResult = Ausfuehren(New Quittung(), Gespeichert.PersistText, Sub(Dialog)
+        Dim Ergebnis As PlugInResult = Ausfuehren(Of frm_Plugin_Base)(New Quittung(), Gespeichert.PersistText, Sub(Dialog)
                                                                                               Datum = Dialog.BriefdatumDateTextBox.Text
                                                                                               Betreff = Dialog.BetreffTextBox.Text
                                                                                               Summe = Element(Of TextBox)(Dialog, "RechnungsbetragTextBox").Text
@@ -53,7 +53,7 @@ Public Class QuittungTests
     <Fact>
     Public Sub OhnePosten_BleibtOKGesperrt_UndAbbrechenGibtNothing()
         Dim OKFrei As Boolean = True
-        Dim Ergebnis As PlugInResult = Ausfuehren(New Quittung(), "", Sub(Dialog)
+        Dim Ergebnis As PlugInResult = Ausfuehren(Of frm_Plugin_Base)(New Quittung(), "", Sub(Dialog)
                                                                           OKFrei = Dialog.ButtonOK.Enabled
                                                                           Dialog.ButtonAbbrechen.PerformClick()
                                                                       End Sub)
