@@ -380,7 +380,7 @@ Public Class frm_Arbeit1
 
         ZifferwerkTable.SetHorizontalLine(0, True, Common.TableCellBorderStyles.Thin)
 
-        ZifferwerkTable.Cells(1, 0).TextEintraege.Add(New Common.TextEintrag(Format(BriefdatumDateTextBox.Text, "d")))
+        ZifferwerkTable.Cells(1, 0).TextEintraege.Add(New Common.TextEintrag(Format(CDate(BriefdatumDateTextBox.Text), "d")))
         ZifferwerkTable.Cells(1, 1).TextEintraege.Add(New Common.TextEintrag("100"))
         ZifferwerkTable.Cells(1, 2).TextEintraege.Add(New Common.TextEintrag("Untersuchung eines Toten - einschließlich Feststellung des Todes und Ausstellung des Leichenschauscheines"))
         ZifferwerkTable.Cells(1, 3).TextEintraege.Add(New Common.TextEintrag(Me.ComboBoxFaktor.Text.Trim))
