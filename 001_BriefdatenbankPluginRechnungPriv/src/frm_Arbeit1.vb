@@ -56,8 +56,10 @@ Public Class frm_Arbeit1
 
     Public Overrides Sub Werte_OhneEventsLesen()
         MyBase.Werte_OhneEventsLesen()
-
-     
+        ' The handlers return while loading, so the calculator and the grid get the loaded values here.
+        Me.m_Summenrechner.AusgangsBetrag = Me.PkvLeistungsDataGrid1.Summe
+        Me.m_Summenrechner.OstAbschlag_verwenden = Me.CheckBoxMinusZehnProzent.Checked
+        Me.PkvLeistungsDataGrid1.MaxFactor = CType(Me.ComboBoxFaktor.Text, Decimal)
     End Sub
 
     Public ReadOnly Property Result() As Briefdatenbank.Plugin.Common.PlugInResult Implements Briefdatenbank.Plugin.Common.IPlugInForm.Result

@@ -52,8 +52,7 @@ Public Class frm_Plugin_PrivatrechnungBase
         CheckBoxMinusZehnProzent.Location = New Point(250, 8)
         LabelFaktor.Text = "Faktor"
         LabelFaktor.AutoSize = True
-        LabelFaktor.Anchor = AnchorStyles.Top Or AnchorStyles.Right
-        LabelFaktor.Location = New Point(400, 9)
+        LinksDavor(LabelFaktor, ComboBoxFaktor)
         ComboBoxFaktor.Anchor = AnchorStyles.Top Or AnchorStyles.Right
         ComboBoxFaktor.Location = New Point(442, 6)
         ComboBoxFaktor.Size = New Size(55, 21)

@@ -51,8 +51,7 @@ Public Class frm_Plugin_RechnungBase
         ComboBoxFrist.Size = New Size(60, 21)
         LabelRechnungsbetrag.Text = "Rechnungsbetrag"
         LabelRechnungsbetrag.AutoSize = True
-        LabelRechnungsbetrag.Anchor = AnchorStyles.Top Or AnchorStyles.Right
-        LabelRechnungsbetrag.Location = New Point(300, 6)
+        LinksDavor(LabelRechnungsbetrag, RechnungsbetragTextBox)
         RechnungsbetragTextBox.ReadOnly = True
         RechnungsbetragTextBox.Anchor = AnchorStyles.Top Or AnchorStyles.Right
         RechnungsbetragTextBox.Location = New Point(412, 3)
@@ -68,6 +67,11 @@ Public Class frm_Plugin_RechnungBase
         ButtonKonten_Bearbeiten.Size = New Size(125, 23)
         PanelButtons.Controls.Add(ButtonKonten_Bearbeiten)
         ResumeLayout(True)
+    End Sub
+
+    ''' <summary>Keeps the label just left of the control, wherever a plug-in's designer puts it.</summary>
+    Protected Shared Sub LinksDavor(ByVal Beschriftung As Label, ByVal Ziel As Control)
+        AddHandler Ziel.LocationChanged, Sub() Beschriftung.Location = New Point(Ziel.Left - Beschriftung.Width - 3, Ziel.Top + 3)
     End Sub
 
     Public Overrides Sub DatenUebernahme(ByVal Daten As PlugInUebergabeDaten)

@@ -9,11 +9,21 @@ Public Module DialogHelfer
 
     ''' <summary>
     ''' Runs Arbeiten with the XMLWert and a fresh copy of the templates; once the dialog shows,
-    ''' Bedienen gets the form. Whatever Bedienen throws closes the dialog and is thrown here.
+    ''' Bedienen gets the form.
     ''' </summary>
     Public Function Ausfuehren(Of T As frm_Plugin_Base)(ByVal PlugIn As IPlugIn, ByVal XMLWert As String, ByVal Bedienen As Action(Of T), Optional ByVal Vorlagen As String = Nothing) As PlugInResult
         Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         Dim Daten As New PlugInUebergabeDaten With {.XMLWert = XMLWert, .VorlagenPfad = If(Vorlagen, VorlagenKopieren())}
+        Dim Ergebnis As PlugInResult = Nothing
+        DialogBedienen(Sub() Ergebnis = PlugIn.Arbeiten(Daten), Bedienen)
+        Return Ergebnis
+    End Function
+
+    ''' <summary>
+    ''' Runs Oeffnen, which shows a dialog of type T; once it shows, Bedienen gets it. Whatever
+    ''' Bedienen throws closes the dialog and is thrown here.
+    ''' </summary>
+    Public Sub DialogBedienen(Of T As Form)(ByVal Oeffnen As Action, ByVal Bedienen As Action(Of T))
         Dim Fehler As Exception = Nothing
         Dim Uhr As New System.Windows.Forms.Timer With {.Interval = 20}
         AddHandler Uhr.Tick, Sub()
@@ -28,11 +38,10 @@ Public Module DialogHelfer
                                  If Dialog.Visible Then Dialog.Close()
                              End Sub
         Uhr.Start()
-        Dim Ergebnis As PlugInResult = PlugIn.Arbeiten(Daten)
+        Oeffnen()
         Uhr.Dispose()
         If Fehler IsNot Nothing Then Throw New Exception("Beim Bedienen des Dialogs: " & Fehler.Message, Fehler)
-        Return Ergebnis
-    End Function
+    End Sub
 
     ''' <summary>A fresh copy of stubs/Vorlagen, so that a test's saved lists stay its own.</summary>
     Public Function VorlagenKopieren() As String
@@ -48,11 +57,16 @@ Public Module DialogHelfer
         Return CType(Dialog.Controls.Find(Name, True).Single(), T)
     End Function
 
-    ''' <summary>Enters one item in a new row of the grid, cell by cell.</summary>
-    Public Sub PostenEingeben(ByVal Grid As PostenDataGridView, ByVal Posten As String, ByVal Betrag As Decimal)
+    ''' <summary>
+    ''' Enters a new row in a grid, or in the grid inside a control, cell by cell: each value that
+    ''' is not Nothing goes into the cell of its column.
+    ''' </summary>
+    Public Sub ZeileEingeben(ByVal Steuerelement As Control, ByVal ParamArray Werte As Object())
+        Dim Grid As DataGridView = If(TryCast(Steuerelement, DataGridView), Steuerelement.Controls.OfType(Of DataGridView)().Single())
         Dim Zeile As Integer = Grid.Rows.Add()
-        Grid.Rows(Zeile).Cells(0).Value = Posten
-        Grid.Rows(Zeile).Cells(1).Value = Betrag
+        For Spalte As Integer = 0 To Werte.Length - 1
+            If Werte(Spalte) IsNot Nothing Then Grid.Rows(Zeile).Cells(Spalte).Value = Werte(Spalte)
+        Next
     End Sub
 
 End Module

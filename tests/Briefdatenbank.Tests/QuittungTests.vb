@@ -8,8 +8,8 @@ Public Class QuittungTests
         Dim Ergebnis As PlugInResult = Ausfuehren(Of frm_Plugin_Base)(New Quittung(), "", Sub(Dialog)
                                                                           Dim Grid As PostenDataGridView = Element(Of PostenDataGridView)(Dialog, "PostenDataGridView1")
                                                                           Dialog.BriefdatumDateTextBox.Text = "01.03.2026"
-                                                                          PostenEingeben(Grid, "Beratung", 50D)
-                                                                          PostenEingeben(Grid, "Material", 25.5D)
+                                                                          ZeileEingeben(Grid, "Beratung", 50D)
+                                                                          ZeileEingeben(Grid, "Material", 25.5D)
                                                                           Frei = Dialog.ButtonOK.Enabled
                                                                           Dialog.ButtonOK.PerformClick()
                                                                       End Sub)

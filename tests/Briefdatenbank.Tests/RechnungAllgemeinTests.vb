@@ -14,8 +14,8 @@ Public Class RechnungAllgemeinTests
                 Dialog.ComboBoxFrist.Text = "30"
                 Dialog.KontenAuswahl1.Konto_Von_Aussen_Einstellen("Privatkonto")
                 Dim Grid As PostenDataGridView = Element(Of PostenDataGridView)(Dialog, "PostenDataGridView1")
-                PostenEingeben(Grid, "Reparatur", 100D)
-                PostenEingeben(Grid, "Ersatzteile", 100D)
+                ZeileEingeben(Grid, "Reparatur", 100D)
+                ZeileEingeben(Grid, "Ersatzteile", 100D)
                 SummeOhne = Dialog.RechnungsbetragTextBox.Text
                 Element(Of CheckBox)(Dialog, "MehrwertsteuerCheckBox").Checked = True
                 Element(Of TextBox)(Dialog, "MWStAlphaNumericTextBox").Text = "19"
@@ -67,7 +67,7 @@ Public Class RechnungAllgemeinTests
     Public Sub MWSt_UngueltigerSatzSperrtOK_AbgehaktZaehltKeinSatz()
         Dim Gesperrt As Boolean = True, OhneMWSt As String = Nothing, Frei As Boolean
         Ausfuehren(Of frm_Plugin_RechnungBase)(New RechnungAllgemein(), "", Sub(Dialog)
-                PostenEingeben(Element(Of PostenDataGridView)(Dialog, "PostenDataGridView1"), "Reparatur", 200D)
+                ZeileEingeben(Element(Of PostenDataGridView)(Dialog, "PostenDataGridView1"), "Reparatur", 200D)
                 Dim MWSt As CheckBox = Element(Of CheckBox)(Dialog, "MehrwertsteuerCheckBox")
                 MWSt.Checked = True
                 Element(Of TextBox)(Dialog, "MWStAlphaNumericTextBox").Text = "1x"
