@@ -45,7 +45,7 @@ End Class
 Public MustInherit Class ListenDataGrid(Of TEintrag As ListenEintrag)
     Inherits UserControl
 
-    Protected ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None}
+    Private ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None}
     Private ReadOnly KatalogSpalte As New DataGridViewComboBoxColumn With {.DropDownWidth = 450, .Width = 90}
     Protected Katalog As DataTable
     Private m_Liste As BindingList(Of TEintrag)

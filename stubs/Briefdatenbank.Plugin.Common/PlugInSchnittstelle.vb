@@ -40,18 +40,6 @@ Public Class PlugInDescription
             Return m_Beschreibung
         End Get
     End Property
-
-    Public ReadOnly Property Typ() As BriefInfoTypen
-        Get
-            Return m_Typ
-        End Get
-    End Property
-
-    Public ReadOnly Property ID() As Integer
-        Get
-            Return m_ID
-        End Get
-    End Property
 End Class
 
 ''' <summary>
