@@ -153,7 +153,6 @@ Public MustInherit Class ListenDataGrid(Of TEintrag As ListenEintrag)
         End Try
         ZeileAnzeigen(e.RowIndex)
         m_Abgleich = False
-        ListeGeaendert()
     End Sub
 
     Private Sub Grid_UserDeletingRow(ByVal sender As Object, ByVal e As DataGridViewRowCancelEventArgs)
