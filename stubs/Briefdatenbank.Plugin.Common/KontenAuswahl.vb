@@ -67,7 +67,10 @@ Public Class KontenAuswahl
         For Each Zeile As DataRow In m_Konten.Rows
             ComboBoxKonto.Items.Add(Zeile("Name").ToString())
         Next
-        ComboBoxKonto.SelectedIndex = Math.Max(ComboBoxKonto.Items.IndexOf(Name), Math.Min(0, ComboBoxKonto.Items.Count - 1))
+        ' The account of that name, else the first one.
+        Dim Index As Integer = ComboBoxKonto.Items.IndexOf(Name)
+        If Index < 0 AndAlso ComboBoxKonto.Items.Count > 0 Then Index = 0
+        ComboBoxKonto.SelectedIndex = Index
     End Sub
 
     Public ReadOnly Property AktuellesKonto() As Konto
