@@ -46,16 +46,22 @@ Public Class PostenDataGridView
         RaiseEvent Summe_Geaendert()
     End Sub
 
-    ''' <summary>What the user enters or deletes in the grid goes into the list at once.</summary>
+    ''' <summary>What the user enters or deletes in the grid goes into the list at once; an emptied amount counts as 0.</summary>
     Private Sub Grid_Geaendert(ByVal sender As Object, ByVal e As EventArgs) Handles Me.CellValueChanged, Me.UserDeletedRow
         If m_Abgleich Then Return
         m_Abgleich = True
         m_Postenliste.Clear()
         For Each Zeile As DataGridViewRow In Rows
-            If Not Zeile.IsNewRow Then m_Postenliste.Rows.Add(If(Zeile.Cells(0).Value, ""), If(Zeile.Cells(1).Value, 0D))
+            If Not Zeile.IsNewRow Then m_Postenliste.Rows.Add(If(Zeile.Cells(0).Value, ""), If(Convert.ToString(Zeile.Cells(1).Value) = "", 0D, Zeile.Cells(1).Value))
         Next
         m_Abgleich = False
         RaiseEvent Summe_Geaendert()
+    End Sub
+
+    ''' <summary>An amount that isn't a number is refused: the cell stays in editing until it is mended.</summary>
+    Private Sub Betrag_Pruefen(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs) Handles Me.CellValidating
+        Dim Text As String = If(e.FormattedValue, "").ToString()
+        e.Cancel = e.ColumnIndex = 1 AndAlso Text <> "" AndAlso Not Decimal.TryParse(Text, New Decimal)
     End Sub
 
     ''' <summary>

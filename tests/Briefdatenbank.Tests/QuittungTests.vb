@@ -62,4 +62,38 @@ Public Class QuittungTests
         Assert.Null(Ergebnis)
     End Sub
 
+    ''' <summary>
+    ''' A new receipt: each text is typed into its cell and ended with Enter, as a user does, then OK
+    ''' is pressed. Abgelehnt gets the texts that the grid refused.
+    ''' </summary>
+    Private Function Eingetippt(ByVal Abgelehnt As List(Of String), ByVal ParamArray Eingaben As (Zeile As Integer, Spalte As Integer, Text As String)()) As PlugInResult
+        Return Ausfuehren(Of frm_Plugin_Base)(New Quittung(), "", Sub(Dialog)
+                                                                  Dim Grid As PostenDataGridView = Element(Of PostenDataGridView)(Dialog, "PostenDataGridView1")
+                                                                  Grid.Focus()
+                                                                  For Each Eingabe In Eingaben
+                                                                      Grid.CurrentCell = Grid.Rows(Eingabe.Zeile).Cells(Eingabe.Spalte)
+                                                                      Grid.BeginEdit(True)
+                                                                      Grid.EditingControl.Text = Eingabe.Text
+                                                                      If Not Grid.EndEdit() Then Abgelehnt.Add(Eingabe.Text)
+                                                                  Next
+                                                                  Dialog.ButtonOK.PerformClick()
+                                                              End Sub)
+    End Function
+
+    <Fact>
+    Public Sub BetragOhneZahl_WirdAbgelehnt_PostenUndSummeBleiben()
+        Dim Abgelehnt As New List(Of String)
+        Dim Ergebnis As PlugInResult = Eingetippt(Abgelehnt, (0, 0, "Attest"), (0, 1, "15,00"), (1, 0, "Kopien"), (1, 1, "7,50"), (0, 1, "abc"))
+
+        Assert.Equal({"abc"}, Abgelehnt)
+        Assert.Equal({"Attest | 15,00 €", "Kopien | 7,50 €", "Summe | 22,50 €"}, Program.Brieftext(Ergebnis).Skip(2))
+    End Sub
+
+    <Fact>
+    Public Sub BetragGeleert_ZaehltAlsNull_SpaetererPostenZaehlt()
+        Dim Ergebnis As PlugInResult = Eingetippt(New List(Of String), (0, 0, "Attest"), (0, 1, "15,00"), (0, 1, ""), (1, 0, "Porto"), (1, 1, "2,00"))
+
+        Assert.Equal({"Attest | 0,00 €", "Porto | 2,00 €", "Summe | 2,00 €"}, Program.Brieftext(Ergebnis).Skip(2))
+    End Sub
+
 End Class
