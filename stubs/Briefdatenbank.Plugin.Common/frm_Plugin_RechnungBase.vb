@@ -45,8 +45,9 @@ Public Class frm_Plugin_RechnungBase
         LabelFrist.Text = "Zahlungsfrist (Tage)"
         LabelFrist.AutoSize = True
         LabelFrist.Location = New Point(6, 6)
+        ComboBoxFrist.DropDownStyle = ComboBoxStyle.DropDownList
         ComboBoxFrist.Items.AddRange(New Object() {"7", "14", "30"})
-        ComboBoxFrist.Text = "14"
+        ComboBoxFrist.SelectedItem = "14"
         ComboBoxFrist.Location = New Point(120, 3)
         ComboBoxFrist.Size = New Size(60, 21)
         LabelRechnungsbetrag.Text = "Rechnungsbetrag"

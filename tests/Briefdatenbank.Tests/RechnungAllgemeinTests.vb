@@ -98,4 +98,18 @@ Public Class RechnungAllgemeinTests
         Assert.Equal("Privatkonto", Konto)
     End Sub
 
+    <Fact>
+    Public Sub FristOhneZahl_WirdNichtAngenommen_ZahlungsaufforderungUndKontoBleiben()
+        Dim Ergebnis As PlugInResult = Ausfuehren(Of frm_Plugin_RechnungBase)(New RechnungAllgemein(), "", Sub(Dialog)
+                Dialog.BriefdatumDateTextBox.Text = "01.03.2026"
+                ZeileEingeben(Element(Of PostenDataGridView)(Dialog, "PostenDataGridView1"), "Reparatur", 200D)
+                Dialog.ComboBoxFrist.Text = "abc"
+                Dialog.ButtonOK.PerformClick()
+            End Sub)
+
+        Assert.Equal({"Bitte überweisen Sie den Betrag von 200,00 € unter Angabe der Rechnungsnummer  bis zum 15.03.2026 auf das folgende Konto:",
+                      "Kontoinhaber | Dr. med. Erika Mustermann", "Bank | Commerzbank Köln",
+                      "IBAN | DE89 3704 0044 0532 0130 00", "BIC | COBADEFFXXX"}, Program.Brieftext(Ergebnis).Skip(3))
+    End Sub
+
 End Class
