@@ -47,6 +47,10 @@ Partial Class frm_Arbeit1
         '
         Me.KontenAuswahl1.LabelsVisible = True
         '
+        'ComboBoxFaktor
+        '
+        Me.ComboBoxFaktor.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        '
         'PanelContent
         '
         Me.PanelContent.Controls.Add(Me.VerstorbenDateTextBox)

@@ -165,8 +165,8 @@ Public Class frm_Arbeit1
                 End If
             Next
 
-            ' The factor is restored as plain text, not by matching an item, so any saved text
-            ' reappears even if it is not in the list.
+            ' The factor is restored as plain text; the box takes only its list's factors, so a
+            ' saved text that is not in the list leaves the selection unchanged.
             Me.ComboBoxFaktor.Text = row.MaxFaktorText
             Me.CheckBoxMinusZehnProzent.Checked = row.MinusZehnProzent
             Me.ComboBoxFrist.Text = row.Frist

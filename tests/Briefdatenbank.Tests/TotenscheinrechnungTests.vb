@@ -87,4 +87,25 @@ Public Class TotenscheinrechnungTests
         Assert.Equal({True, False, False, False, False, False}, Frei)
     End Sub
 
+    ''' <summary>The factor and the amount of the letter's item row.</summary>
+    Private Function FaktorUndBetrag(ByVal Ergebnis As PlugInResult) As String
+        Dim Tabelle As Table = Ergebnis.Liste_Texte.OfType(Of Table)().First()
+        Return Tabelle.Cells(1, 3).TextEintraege(0).Text & " | " & Tabelle.Cells(1, 4).TextEintraege(0).Text
+    End Function
+
+    <Fact>
+    Public Sub FaktorNichtInDerListe_GezeigterFaktorWirdBerechnetUndGespeichert_GespeicherterTextOeffnetWieder()
+        Dim Eingetippt As PlugInResult = Ausfuehren(Of frm_Plugin_PrivatrechnungBase)(New Totenscheinrechnung(), "", Sub(Dialog)
+                Ausfuellen(Dialog)
+                Dialog.ComboBoxFaktor.Text = "3,0"
+                Dialog.ButtonOK.PerformClick()
+            End Sub)
+        Dim Alt As String = Eingetippt.PersistText.Replace(">2,3</MaxFaktorText>", ">abc</MaxFaktorText>")
+        Dim WiederGeoeffnet As PlugInResult = Ausfuehren(Of frm_Plugin_PrivatrechnungBase)(New Totenscheinrechnung(), Alt, Sub(Dialog) Dialog.ButtonOK.PerformClick())
+
+        Assert.Equal("2,3 | 33,51 €", FaktorUndBetrag(Eingetippt))
+        Assert.Contains(">abc</MaxFaktorText>", Alt)
+        Assert.Equal("2,3 | 33,51 €", FaktorUndBetrag(WiederGeoeffnet))
+    End Sub
+
 End Class
