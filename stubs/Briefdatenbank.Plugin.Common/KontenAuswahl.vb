@@ -31,11 +31,11 @@ Public Class KontenAuswahl
 
     Public Sub New()
         Dim Felder As String() = {"Konto", "Inhaber", "Bank", "IBAN", "BIC"}
+        ' Holder and bank have a row each, wide enough for 40 characters; IBAN and BIC share the last row.
+        Dim Orte As Point() = {New Point(0, 3), New Point(0, 24), New Point(0, 39), New Point(0, 54), New Point(330, 54)}
         For i As Integer = 0 To Felder.Length - 1
-            Dim Spalte As Integer = If(i < 3, 0, 230)
-            Dim Zeile As Integer = If(i < 3, i, i - 2)
-            Beschriftungen.Add(New Label With {.Text = Felder(i), .Visible = False, .AutoSize = True, .Location = New Point(Spalte, Zeile * 22 + 3)})
-            If i > 0 Then Werte.Add(New Label With {.AutoSize = True, .Location = New Point(Spalte + If(i < 3, 79, 40), Zeile * 22 + 3)})
+            Beschriftungen.Add(New Label With {.Text = Felder(i), .Visible = False, .AutoSize = True, .Location = Orte(i)})
+            If i > 0 Then Werte.Add(New Label With {.AutoSize = True, .Location = New Point(Orte(i).X + If(i < 4, 79, 40), Orte(i).Y)})
         Next
         Controls.Add(ComboBoxKonto)
         Controls.AddRange(Beschriftungen.ToArray())
