@@ -212,7 +212,7 @@ Public Class frm_Arbeit1
             NeueZeile.Datum = Leistung.Datum
             NeueZeile.Betrag = Leistung.Betrag
             NeueZeile.Faktor = Leistung.Faktor
-            NeueZeile.LeistungsNr = Leistung.Leistung.Ziffer
+            NeueZeile.LeistungsNr = If(Leistung.Leistung Is Nothing, "", Leistung.Leistung.Ziffer)
             NeueZeile.LeistungsText = Leistung.Text
             NeueZeile.Punktzahl = Leistung.Punktzahl
 
@@ -222,7 +222,7 @@ Public Class frm_Arbeit1
         For Each Diagnose As Common.DiagnosenDataGridItem In Me.DiagnosenDataGrid1.Liste
             Dim NeueZeile As BasisDataSet.DiagnosenRow = CType(DriveingDs.Diagnosen.NewRow(), BasisDataSet.DiagnosenRow)
             NeueZeile.Datum = Diagnose.Datum
-            NeueZeile.ICDNr = Diagnose.Diagnose.ICD
+            NeueZeile.ICDNr = If(Diagnose.Diagnose Is Nothing, "", Diagnose.Diagnose.ICD)
             NeueZeile.ICDText = Diagnose.Text
             DriveingDs.Diagnosen.Rows.Add(NeueZeile)
         Next

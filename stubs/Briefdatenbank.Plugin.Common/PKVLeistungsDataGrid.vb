@@ -172,7 +172,7 @@ Public Class PKVLeistungsDataGrid
         Dim Fett As New List(Of Integer)
         Zeilen.Add({"Datum", "Ziffer", "Text", "Faktor", "Betrag"})
         For Each Eintrag As PKVLeistungDataGridItem In m_Liste
-            Zeilen.Add({Eintrag.Datum.ToShortDateString, Eintrag.Leistung.Ziffer, Eintrag.Text, Eintrag.Faktor.ToString(), Eintrag.Betrag.ToString("c")})
+            Zeilen.Add({Eintrag.Datum.ToShortDateString, If(Eintrag.Leistung Is Nothing, "", Eintrag.Leistung.Ziffer), Eintrag.Text, Eintrag.Faktor.ToString(), Eintrag.Betrag.ToString("c")})
         Next
         Dim Linien As New List(Of Integer) From {0, Zeilen.Count - 1}
         If Summenrechner.OstAbschlag_verwenden Then

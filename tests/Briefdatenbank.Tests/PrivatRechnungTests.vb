@@ -94,6 +94,20 @@ Public Class PrivatRechnungTests
     End Sub
 
     <Fact>
+    Public Sub GespeicherteRechnung_DiagnoseUndLeistungNichtMehrImKatalog_WirdWiederGespeichert()
+        Dim Gespeichert As PlugInResult = NeueRechnung(New Date(2026, 12, 14), "2,3", False)
+        Dim Alt As String = Gespeichert.PersistText.Replace("<ICDNr>J06.9</ICDNr>", "<ICDNr>J99.9</ICDNr>").Replace("<LeistungsNr>1</LeistungsNr>", "<LeistungsNr>9999</LeistungsNr>")
+
+        Dim Ergebnis As PlugInResult = Ausfuehren(Of frm_Plugin_PrivatrechnungBase)(New PrivatRechnung(), Alt, Sub(Dialog) Dialog.ButtonOK.PerformClick())
+
+        Assert.Equal(-17.53D, Ergebnis.Geldbetrag)
+        Dim Zeilen As List(Of String) = Program.Brieftext(Ergebnis)
+        Assert.Contains("14.12.2026 |  | Akute Infektion der oberen Atemwege, nicht näher bezeichnet", Zeilen)
+        Assert.Contains("14.12.2026 |  | Beratung - auch mittels Fernsprecher | 2,3 | 10,72 €", Zeilen)
+        Assert.Contains("<ICDText>Akute Infektion der oberen Atemwege, nicht näher bezeichnet</ICDText>", Ergebnis.PersistText)
+    End Sub
+
+    <Fact>
     Public Sub OhneDiagnoseOhneLeistungUngueltigerFaktor_SperrenOK()
         Dim Frei As New List(Of Boolean)
         Dim FaktorRot As Boolean
