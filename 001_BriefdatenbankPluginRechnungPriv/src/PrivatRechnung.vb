@@ -33,11 +33,12 @@ Public Class PrivatRechnung
         UebergabeDaten.FormBeschreibung = m_Description.Beschreibung
         UebergabeDaten.FormText = m_Description.Text
         UebergabeDaten.Betreff = "Privatrechnung für ärztliche Leistungen"
-        Dim AGF1Form As New frm_Arbeit1(UebergabeDaten)
-        ' ShowDialog blocks until the form closes, so Result is read only after the user has
-        ' finished.
-        AGF1Form.ShowDialog()
-        Return AGF1Form.Result
+        Using AGF1Form As New frm_Arbeit1(UebergabeDaten)
+            ' ShowDialog blocks until the form closes, so Result is read only after the user has
+            ' finished.
+            AGF1Form.ShowDialog()
+            Return AGF1Form.Result
+        End Using
     End Function
 #End Region
 

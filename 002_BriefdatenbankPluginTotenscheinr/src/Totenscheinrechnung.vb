@@ -26,11 +26,11 @@ Public Class Totenscheinrechnung
         UebergabeDaten.FormText = m_Description.Text
         UebergabeDaten.Betreff = "Rechnung"
 
-        With New frm_Arbeit1(UebergabeDaten)
-            .ShowDialog()
+        Using Formular As New frm_Arbeit1(UebergabeDaten)
+            Formular.ShowDialog()
             ' Read only after the modal dialog closes.
-            Return .Result
-        End With
+            Return Formular.Result
+        End Using
     End Function
 
     Public ReadOnly Property Description() As PlugInDescription Implements IPlugIn.Description

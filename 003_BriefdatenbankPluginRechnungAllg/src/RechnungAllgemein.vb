@@ -24,11 +24,12 @@ Public Class RechnungAllgemein
         UebergabeDaten.FormBeschreibung = m_Description.Beschreibung
         UebergabeDaten.FormText = m_Description.Text
         UebergabeDaten.Betreff = "Rechnung"
-        Dim f As New frm_Arbeit1(UebergabeDaten)
-        ' ShowDialog blocks until the form closes, so Result is read only after the user has
-        ' finished.
-        f.ShowDialog()
-        Return f.Result
+        Using f As New frm_Arbeit1(UebergabeDaten)
+            ' ShowDialog blocks until the form closes, so Result is read only after the user has
+            ' finished.
+            f.ShowDialog()
+            Return f.Result
+        End Using
     End Function
 
 End Class

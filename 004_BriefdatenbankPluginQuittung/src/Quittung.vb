@@ -28,11 +28,12 @@ Public Class Quittung
         UebergabeDaten.FormBeschreibung = m_Description.Beschreibung
         UebergabeDaten.FormText = m_Description.Text
         UebergabeDaten.Betreff = "Quittung"
-        Dim f As New frm_Arbeit(UebergabeDaten)
-        ' ShowDialog blocks until the form closes, so Result is read only after the user has
-        ' finished.
-        f.ShowDialog()
-        Return f.Result
+        Using f As New frm_Arbeit(UebergabeDaten)
+            ' ShowDialog blocks until the form closes, so Result is read only after the user has
+            ' finished.
+            f.ShowDialog()
+            Return f.Result
+        End Using
     End Function
 
     ' Eigenschaften '
