@@ -13,10 +13,9 @@ Public Class frm_Arbeit1
 #Region "member Variabalen"
 
     ''' <summary>
-    ''' Base fee for item 100. The Decimal constructor with scale 2 makes this 14.57; every total is
-    ''' a multiple of it.
+    ''' Base fee for item 100, which the factor multiplies.
     ''' </summary>
-    Private m_TotenscheinEinfach As Decimal = New Decimal(1457, 0, 0, False, 2)
+    Private m_TotenscheinEinfach As Decimal = 14.57D
 
     Private m_Summe As Decimal = 0.0
 
@@ -269,20 +268,18 @@ Public Class frm_Arbeit1
 
         Else
             '----------------------------------------------------------------------------------------------------------
-            m_Betrag_Leichenschau = Decimal.Multiply(m_TotenscheinEinfach, CDec(Me.ComboBoxFaktor.Text))
+            m_Betrag_Leichenschau = m_TotenscheinEinfach * CDec(Me.ComboBoxFaktor.Text)
 
             m_BetragWegegeld = m_Wegegeldeintrag.Summe
 
-            m_Betrag_Zwischensumme = Decimal.Add(m_Betrag_Leichenschau, m_BetragWegegeld)
+            m_Betrag_Zwischensumme = m_Betrag_Leichenschau + m_BetragWegegeld
 
             '----------------------------------------------------------------------------------------------------------
-            Dim OstAbschlag As Decimal = 0.0
-
             If Me.CheckBoxMinusZehnProzent.Checked Then
                 ' The discount is a tenth of the subtotal including Wegegeld, rounded to cents.
                 ' Math.Round on Decimal rounds halves to even, so a subtotal of 50.25 gives 5.025,
                 ' then 5.02, and a total of 45.23.
-                m_Betrag_OstAbschlag = Decimal.Divide(m_Betrag_Zwischensumme, CDec(10))
+                m_Betrag_OstAbschlag = m_Betrag_Zwischensumme / 10
                 m_Betrag_OstAbschlag = Math.Round(m_Betrag_OstAbschlag, 2)
 
             End If
@@ -397,7 +394,7 @@ Public Class frm_Arbeit1
 
         '----------------------------------------------------------------------------------------------------------
 
-        Dim tmp_ixzeile As Integer = 3
+        Dim ZeileGesamt As Integer = 3
 
         If Me.CheckBoxMinusZehnProzent.Checked Then
             ZifferwerkTable.Cells(3, 0).TextEintraege.Add(New Common.TextEintrag("Zwischensumme", Common.TextFormats.Standard_Fett))
@@ -411,13 +408,13 @@ Public Class frm_Arbeit1
             ZifferwerkTable.SetHorizontalLine(4, True, Common.TableCellBorderStyles.Thin)
 
             ' The Gesamt row is always the last row: 5 with the discount, 3 without.
-            tmp_ixzeile = 5
+            ZeileGesamt = 5
 
         End If
 
-        ZifferwerkTable.Cells(tmp_ixzeile, 0).TextEintraege.Add(New Common.TextEintrag("Gesamt", Common.TextFormats.Standard_Fett))
-        ZifferwerkTable.Cells(tmp_ixzeile, 4).TextEintraege.Add(New Common.TextEintrag(Format(m_Summe, "c"), Common.TextFormats.Standard_Fett))
-        ZifferwerkTable.Cells(tmp_ixzeile, 4).Borders.BottomBorder = Common.TableCellBorderStyles.Solid
+        ZifferwerkTable.Cells(ZeileGesamt, 0).TextEintraege.Add(New Common.TextEintrag("Gesamt", Common.TextFormats.Standard_Fett))
+        ZifferwerkTable.Cells(ZeileGesamt, 4).TextEintraege.Add(New Common.TextEintrag(Format(m_Summe, "c"), Common.TextFormats.Standard_Fett))
+        ZifferwerkTable.Cells(ZeileGesamt, 4).Borders.BottomBorder = Common.TableCellBorderStyles.Solid
 
         ' Column 4 holds the amounts and is right-aligned in every row, including the header.
         For i As Integer = 0 To ZifferwerkTable.NumRows - 1
