@@ -33,11 +33,11 @@ Public Class PrivatRechnung
         UebergabeDaten.FormBeschreibung = m_Description.Beschreibung
         UebergabeDaten.FormText = m_Description.Text
         UebergabeDaten.Betreff = "Privatrechnung für ärztliche Leistungen"
-        Using AGF1Form As New frm_Arbeit1(UebergabeDaten)
+        Using Formular As New frm_Arbeit1(UebergabeDaten)
             ' ShowDialog blocks until the form closes, so Result is read only after the user has
             ' finished.
-            AGF1Form.ShowDialog()
-            Return AGF1Form.Result
+            Formular.ShowDialog()
+            Return Formular.Result
         End Using
     End Function
 #End Region

@@ -93,14 +93,14 @@ Public Class frm_Arbeit1
     Sub ReadDataFromDataSetString(ByVal Daten As Briefdatenbank.Plugin.Common.PlugInUebergabeDaten)
         ' An empty string means a new invoice, and the form keeps its initial values.
         If Daten.XMLWert <> "" Then
-            Dim DriveingDs As New BasisDataSet
+            Dim DS As New BasisDataSet
             Dim reader As New IO.StringReader(Daten.XMLWert)
 
-            DriveingDs.ReadXml(reader)
+            DS.ReadXml(reader)
 
             ' Expects at least one row in Einfach. WriteDataToDataSetString always writes exactly
             ' one.
-            With DirectCast(DriveingDs.Einfach.Rows(0), BasisDataSet.EinfachRow)
+            With DirectCast(DS.Einfach.Rows(0), BasisDataSet.EinfachRow)
                 Me.RechungNummerTextBox.Text = .RechnungsNummer
                 ' The date is stored as a short date string and parsed back with CType on OK, so
                 ' both directions depend on the current culture.
@@ -118,7 +118,7 @@ Public Class frm_Arbeit1
             Dim NeuesItem As Common.DiagnosenDataGridItem = Nothing
             Dim TextIstGleich As Common.Diagnose = Nothing
             Dim DiagnoseGefunden As Common.Diagnose = Nothing
-            For Each Diagnose As BasisDataSet.DiagnosenRow In DriveingDs.Diagnosen
+            For Each Diagnose As BasisDataSet.DiagnosenRow In DS.Diagnosen
                 NeuesItem = Me.DiagnosenDataGrid1.Liste.AddNew()
                 NeuesItem.Datum = Diagnose.Datum
                 TextIstGleich = Nothing
@@ -148,7 +148,7 @@ Public Class frm_Arbeit1
             Dim NeuesItemPKV As Common.PKVLeistungDataGridItem = Nothing
             Dim TextIstGleichPKV As Common.PKVLeistung = Nothing
             Dim LeistungGefunden As Common.PKVLeistung = Nothing
-            For Each Leistung As BasisDataSet.LeistungenRow In DriveingDs.Leistungen
+            For Each Leistung As BasisDataSet.LeistungenRow In DS.Leistungen
                 NeuesItemPKV = Me.PkvLeistungsDataGrid1.Liste.AddNew()
                 NeuesItemPKV.Datum = Leistung.Datum
                 TextIstGleichPKV = Nothing
@@ -179,24 +179,24 @@ Public Class frm_Arbeit1
 
             Dim PostenDataTable As PostenDataset.PostenlisteDataTable = Me.PostenDataGridView1.PostenlisteDataTable
 
-            Dim PostenNeueListe As PostenDataset.PostenlisteRow = Nothing
+            Dim NeuerPosten As PostenDataset.PostenlisteRow = Nothing
 
-            For Each Posten As BasisDataSet.ExtraLeistungenRow In DriveingDs.ExtraLeistungen.Rows
+            For Each Posten As BasisDataSet.ExtraLeistungenRow In DS.ExtraLeistungen.Rows
 
-                PostenNeueListe = CType(PostenDataTable.NewRow(), PostenDataset.PostenlisteRow)
-                PostenNeueListe.Betrag = Posten.Betrag
-                PostenNeueListe.Posten = Posten.Posten
+                NeuerPosten = CType(PostenDataTable.NewRow(), PostenDataset.PostenlisteRow)
+                NeuerPosten.Betrag = Posten.Betrag
+                NeuerPosten.Posten = Posten.Posten
 
-                PostenDataTable.Rows.Add(PostenNeueListe)
+                PostenDataTable.Rows.Add(NeuerPosten)
             Next
 
         End If
     End Sub
 
     Sub WriteDataToDataSetString()
-        Dim DriveingDs As New BasisDataSet
+        Dim DS As New BasisDataSet
         'Sammeln des Masterdatensatzes
-        Dim MasterRow As BasisDataSet.EinfachRow = CType(DriveingDs.Einfach.NewRow(), BasisDataSet.EinfachRow)
+        Dim MasterRow As BasisDataSet.EinfachRow = CType(DS.Einfach.NewRow(), BasisDataSet.EinfachRow)
         MasterRow.RechnungsNummer = Me.RechungNummerTextBox.Text
         MasterRow.Briefdatum = CType(Me.BriefdatumDateTextBox.Text, Date)
         MasterRow.Betreff = Me.BetreffTextBox.Text
@@ -204,11 +204,11 @@ Public Class frm_Arbeit1
         MasterRow.MinusZehnProzent = Me.CheckBoxMinusZehnProzent.Checked
         MasterRow.Frist = Me.ComboBoxFrist.Text
         MasterRow.Konto = Me.KontenAuswahl1.AktuellesKonto.Name
-        DriveingDs.Einfach.Rows.Add(MasterRow)
+        DS.Einfach.Rows.Add(MasterRow)
 
 
         For Each Leistung As Common.PKVLeistungDataGridItem In Me.PkvLeistungsDataGrid1.Liste
-            Dim NeueZeile As BasisDataSet.LeistungenRow = CType(DriveingDs.Leistungen.NewRow(), BasisDataSet.LeistungenRow)
+            Dim NeueZeile As BasisDataSet.LeistungenRow = CType(DS.Leistungen.NewRow(), BasisDataSet.LeistungenRow)
             NeueZeile.Datum = Leistung.Datum
             NeueZeile.Betrag = Leistung.Betrag
             NeueZeile.Faktor = Leistung.Faktor
@@ -216,34 +216,34 @@ Public Class frm_Arbeit1
             NeueZeile.LeistungsText = Leistung.Text
             NeueZeile.Punktzahl = Leistung.Punktzahl
 
-            DriveingDs.Leistungen.Rows.Add(NeueZeile)
+            DS.Leistungen.Rows.Add(NeueZeile)
         Next
 
         For Each Diagnose As Common.DiagnosenDataGridItem In Me.DiagnosenDataGrid1.Liste
-            Dim NeueZeile As BasisDataSet.DiagnosenRow = CType(DriveingDs.Diagnosen.NewRow(), BasisDataSet.DiagnosenRow)
+            Dim NeueZeile As BasisDataSet.DiagnosenRow = CType(DS.Diagnosen.NewRow(), BasisDataSet.DiagnosenRow)
             NeueZeile.Datum = Diagnose.Datum
             NeueZeile.ICDNr = If(Diagnose.Diagnose Is Nothing, "", Diagnose.Diagnose.ICD)
             NeueZeile.ICDText = Diagnose.Text
-            DriveingDs.Diagnosen.Rows.Add(NeueZeile)
+            DS.Diagnosen.Rows.Add(NeueZeile)
         Next
 
         Dim PostenDataTable As PostenDataset.PostenlisteDataTable = Me.PostenDataGridView1.PostenlisteDataTable
 
-        Dim PostenNeueListe As BasisDataSet.ExtraLeistungenRow = Nothing
+        Dim NeuerPosten As BasisDataSet.ExtraLeistungenRow = Nothing
 
         For Each Posten As PostenDataset.PostenlisteRow In PostenDataTable
-            PostenNeueListe = CType(DriveingDs.ExtraLeistungen.NewRow(), BasisDataSet.ExtraLeistungenRow)
-            PostenNeueListe.Betrag = Posten.Betrag
-            PostenNeueListe.Posten = Posten.Posten
+            NeuerPosten = CType(DS.ExtraLeistungen.NewRow(), BasisDataSet.ExtraLeistungenRow)
+            NeuerPosten.Betrag = Posten.Betrag
+            NeuerPosten.Posten = Posten.Posten
 
-            DriveingDs.ExtraLeistungen.Rows.Add(PostenNeueListe)
+            DS.ExtraLeistungen.Rows.Add(NeuerPosten)
 
         Next
 
         Dim sb As New System.Text.StringBuilder
         Dim writer As New System.IO.StringWriter(sb)
 
-        DriveingDs.WriteXml(writer)
+        DS.WriteXml(writer)
 
         ' This is the string that ReadDataFromDataSetString reads back when the invoice is edited
         ' again.
@@ -266,8 +266,7 @@ Public Class frm_Arbeit1
         Try
             ' Conversion uses the current culture. On failure MaxFactor keeps its old value, and
             ' the red colour makes CheckOK fail.
-            Dim value As Decimal = CType(Me.ComboBoxFaktor.Text, Decimal)
-            Me.PkvLeistungsDataGrid1.MaxFactor = value
+            Me.PkvLeistungsDataGrid1.MaxFactor = CType(Me.ComboBoxFaktor.Text, Decimal)
             Me.ComboBoxFaktor.ForeColor = System.Drawing.SystemColors.WindowText
         Catch ex As Exception
             Me.ComboBoxFaktor.ForeColor = System.Drawing.Color.Red
@@ -331,11 +330,9 @@ Public Class frm_Arbeit1
         m_Result.Liste_Texte.Add(Paragraph)
         Paragraph.TextEintraege.Add(New TextEintrag("Leistungen", TextFormats.Fett))
 
-        Dim TablePostenListe As PostenDataset.PostenlisteDataTable = Me.PostenDataGridView1.PostenlisteDataTable
-
         ' The calculator and the extra-items table are passed in, so the table is built from the
         ' same inputs as m_Summe.
-        m_Result.Liste_Texte.Add(Me.PkvLeistungsDataGrid1.ToTable(Me.m_Summenrechner, TablePostenListe))
+        m_Result.Liste_Texte.Add(Me.PkvLeistungsDataGrid1.ToTable(Me.m_Summenrechner, Me.PostenDataGridView1.PostenlisteDataTable))
       
         ' Geldbetrag holds the invoice total with its sign reversed.
         Me.m_Result.Geldbetrag = Me.m_Summe * -1
