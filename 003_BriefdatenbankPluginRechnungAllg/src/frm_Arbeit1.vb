@@ -225,9 +225,7 @@ Public Class frm_Arbeit1
         Paragraph.TextEintraege.Add(New Common.TextEintrag("die folgenden erbrachten Leistungen stelle ich Ihnen heute in Rechnung:"))
         Me.m_Result.Liste_Texte.Add(Paragraph)
 
-        Dim Tabelle As Common.Table
-        Tabelle = PostenDataGridView1.ToTable(m_Mehrwertsteuersatz)
-        Me.m_Result.Liste_Texte.Add(Tabelle)
+        Me.m_Result.Liste_Texte.Add(PostenDataGridView1.ToTable(m_Mehrwertsteuersatz))
         ' The gross total is stored as a negative amount, so 238 becomes -238.
         m_Result.Geldbetrag = m_Summe * -1D
         m_Result.Liste_Texte.Add(KontenAuswahl1.ToRechnungsTextParagraph(m_Summe, RechungNummerTextBox.Text, Spaetestdatum))

@@ -140,8 +140,7 @@ Public Class frm_Arbeit
         m_Result.Liste_Texte.Add(Paragraph)
         Paragraph.TextEintraege.Add(New TextEintrag("Auflistung der einzelnen Rechnungsposten", TextFormats.bold))
 
-        Dim Table As Common.Table = PostenDataGridView1.ToTable(0D)
-        m_Result.Liste_Texte.Add(Table)
+        m_Result.Liste_Texte.Add(PostenDataGridView1.ToTable(0D))
     End Sub
 #End Region
 
